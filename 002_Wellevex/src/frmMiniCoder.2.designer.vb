@@ -1,0 +1,65 @@
+Partial Class frmMiniCoder
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnSetDeviceAddress As System.Windows.Forms.Button
+    Friend WithEvents btnSetOpParams As System.Windows.Forms.Button
+    Friend WithEvents btnReset As System.Windows.Forms.Button
+    Friend WithEvents btnSetEEPROM As System.Windows.Forms.Button
+    Friend WithEvents btnFactoryDefault As System.Windows.Forms.Button
+    Friend WithEvents BtnSetSerialNum As System.Windows.Forms.Button
+    Friend WithEvents gbSerialPort As System.Windows.Forms.GroupBox
+    Friend WithEvents cbbBaudrate As System.Windows.Forms.ComboBox
+    Friend WithEvents btnGetBaud As System.Windows.Forms.Button
+    Friend WithEvents btnSetBaudSerial As System.Windows.Forms.Button
+    Friend WithEvents btnClearError As System.Windows.Forms.Button
+    Friend WithEvents lstErrors As System.Windows.Forms.ListView
+    Friend WithEvents btnClearErrCount As System.Windows.Forms.Button
+    Friend WithEvents btnGetErrors As System.Windows.Forms.Button
+    Friend WithEvents txtGetSN As System.Windows.Forms.TextBox
+    Friend WithEvents txtGetVersion As System.Windows.Forms.TextBox
+    Friend WithEvents txtGetAddress As System.Windows.Forms.TextBox
+    Friend WithEvents txtGetDeviceName As System.Windows.Forms.TextBox
+    Friend WithEvents txtGetSysStatus As System.Windows.Forms.TextBox
+    Friend WithEvents txtSetDeviceAddress As System.Windows.Forms.TextBox
+    Friend WithEvents txtSetSerialNum As System.Windows.Forms.TextBox
+    Friend WithEvents tabCtrl As System.Windows.Forms.TabControl
+    Friend WithEvents btnSetOfsA As System.Windows.Forms.Button
+    Friend WithEvents txtSetOfsA As System.Windows.Forms.TextBox
+    Friend WithEvents txtGetOfsA As System.Windows.Forms.TextBox
+    Friend WithEvents btnGetOfsA As System.Windows.Forms.Button
+    Friend WithEvents btnSetGainA As System.Windows.Forms.Button
+    Friend WithEvents txtSetGainA As System.Windows.Forms.TextBox
+    Friend WithEvents txtGetGainA As System.Windows.Forms.TextBox
+    Friend WithEvents btnGetGainA As System.Windows.Forms.Button
+    Friend WithEvents btnSetOfsB As System.Windows.Forms.Button
+    Friend WithEvents txtSetOfsB As System.Windows.Forms.TextBox
+    Friend WithEvents txtGetOfsB As System.Windows.Forms.TextBox
+    Friend WithEvents btnGetOfsB As System.Windows.Forms.Button
+    Friend WithEvents btnSetGainB As System.Windows.Forms.Button
+    Friend WithEvents txtSetGainB As System.Windows.Forms.TextBox
+    Friend WithEvents txtGetGainB As System.Windows.Forms.TextBox
+    Friend WithEvents btnGetGainB As System.Windows.Forms.Button
+    Friend WithEvents cbDirection As System.Windows.Forms.ComboBox
+    Friend WithEvents txtSetPositionCount As System.Windows.Forms.TextBox
+    Friend WithEvents txtGetPositionCount As System.Windows.Forms.TextBox
+    Friend WithEvents btnSetPosCount As System.Windows.Forms.Button
+    Friend WithEvents btnGetPosCount As System.Windows.Forms.Button
+    Friend WithEvents lblSrcExplanation2 As System.Windows.Forms.Label
+    Friend WithEvents lblSrcExplanation1 As System.Windows.Forms.Label
+    Friend WithEvents btnSetPowerB As System.Windows.Forms.Button
+    Friend WithEvents txtSetPowerB As System.Windows.Forms.TextBox
+    Friend WithEvents txtGetPowerB As System.Windows.Forms.TextBox
+    Friend WithEvents btnGetPowerB As System.Windows.Forms.Button
+    Friend WithEvents btnSetPowerA As System.Windows.Forms.Button
+    Friend WithEvents txtSetPowerA As System.Windows.Forms.TextBox
+    Friend WithEvents txtGetPowerA As System.Windows.Forms.TextBox
+    Friend WithEvents btnGetPowerA As System.Windows.Forms.Button
+    Friend WithEvents tabUser As System.Windows.Forms.TabPage
+    Friend WithEvents txtSetAnalogSelect As System.Windows.Forms.TextBox
+    Friend WithEvents txtGetAnalogSelect As System.Windows.Forms.TextBox
+    Friend WithEvents btnGetAnalogSelect As System.Windows.Forms.Button
+    Friend WithEvents btnSetAnalogSelect As System.Windows.Forms.Button
+    Friend WithEvents txtSetVoltFilter As System.Windows.Forms.TextBox
+    Friend WithEvents txtGetVoltFilter As System.Windows.Forms.TextBox
+
+End Class
