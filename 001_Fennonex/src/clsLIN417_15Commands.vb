@@ -157,8 +157,7 @@ Public Class clsLIN417_15Commands
             Direction = (CW <> 0)
         End Get
         Set(ByVal value As Boolean)
-            ' Not True converts to 0 and Not False to -1, so CW is nonzero only for value False.
-            CW = CShort(Not (value))
+            CW = CShort(value)
             If value = True Then
                 ' Writes the new direction to the port at once, with the step line held high: 3
                 ' sets bit 1, 1 clears it.

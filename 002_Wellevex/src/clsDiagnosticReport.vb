@@ -78,10 +78,9 @@ Public Class clsDiagnosticReport
 
 
                 For Each Cmd In MR302.ListCommands
-                    ' Compares the name from index 3 on. "R07FC5" is skipped, but "R07FC5X" is
-                    ' listed. A name shorter than three characters throws, and the Catch below
-                    ' reports the file as not saved.
-                    If Cmd.Cmd.Substring(3) <> "FC5" Then
+                    ' Leaves out the write-only FC5x command rows. A name shorter than three
+                    ' characters throws, and the Catch below reports the file as not saved.
+                    If Cmd.Cmd.Substring(0, 3) <> "FC5" Then
                         ' Columns are register right-aligned to 8, then name dot-padded to 24,
                         ' then value dot-padded to 10. Longer text is not cut, so the columns
                         ' shift.

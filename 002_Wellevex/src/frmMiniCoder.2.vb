@@ -60,7 +60,7 @@ Partial Public Class frmMiniCoder
         DataGridView1.Columns("Register").Width = 85
         DataGridView1.Columns("Register").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         DataGridView1.Columns("RegCount").Width = 85
-        DataGridView1.Columns("Regcount").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+        DataGridView1.Columns("RegCount").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         DataGridView1.Columns("Access").Width = 85
         DataGridView1.Columns("Access").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         DataGridView1.Columns("User").Width = 80
@@ -684,7 +684,7 @@ Partial Public Class frmMiniCoder
     Private Sub getADCReadings()
 
         Dim i As Integer
-        Dim Values(8) As String
+        Dim Values(7) As String
         Values(0) = " ADC Counts"
 
         For i = 0 To 6
@@ -719,7 +719,7 @@ Partial Public Class frmMiniCoder
     ''' Min is padded to 5 characters and max to 9, so the numbers line up under the header.
     ''' </summary>
     Private Sub ReadMinMaxValues()
-        Dim Values(5) As String
+        Dim Values(4) As String
         Values(0) = "  Optic Levels"
         Values(1) = "  Min      Max"
         Values(2) = "  ------------"
