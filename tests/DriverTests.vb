@@ -27,11 +27,11 @@ Public Class DriverTests
             {"P37_OutputVoltage", &H308, 1}, {"P36_OutputCurrent", &H309, 1}, {"P38_OperatingMode", &H105, 1},
             {"P3A_LED_Current", &H338, 1}, {"P39_LED_Pulsewidth", &H339, 1}}
         For i As Integer = 0 To Rows.GetUpperBound(0)
-            Dim Name As String = CStr(Rows(i, 0)), Register As Integer = CInt(Rows(i, 1))
-            Dim Value As Integer = If(CInt(Rows(i, 2)) = 2, 70000 + i, 300 + i)
+            Dim Name As String = CStr(Rows(i, 0)), Register As Integer = CInt(Rows(i, 1)), Words As Integer = CInt(Rows(i, 2))
+            Dim Value As Integer = If(Words = 2, 70000 + i, 300 + i)
             CallByName(Encoder, Name, CallType.Let, Value.ToString)
-            Assert.Equal(Value, If(CInt(Rows(i, 2)) = 2, CInt(Device.Registers(Register)) << 16, 0) + Device.Registers(Register + CInt(Rows(i, 2)) - 1))
-            Device.Registers(Register + CInt(Rows(i, 2)) - 1) += 1US
+            Assert.Equal(Value, MiniCoderTests.Held(Device, Register, Words))
+            MiniCoderTests.Put(Device, Register, Words, Value + 1)
             Assert.Equal((Value + 1).ToString, CallByName(Encoder, Name, CallType.Get))
         Next
         Device.Registers(1) = 1

@@ -7,7 +7,7 @@ Imports DevComponents.Instrumentation
 ''' </summary>
 Public Class MiniCoderTests
 
-    Private Shared Sub Put(ByVal Device As EncoderDevice, ByVal Register As Integer, ByVal Words As Integer, ByVal Value As Integer)
+    Friend Shared Sub Put(ByVal Device As EncoderDevice, ByVal Register As Integer, ByVal Words As Integer, ByVal Value As Integer)
         If Words = 2 Then
             Device.Registers(Register) = CUShort((Value >> 16) And &HFFFF)
             Device.Registers(Register + 1) = CUShort(Value And &HFFFF)
@@ -16,7 +16,7 @@ Public Class MiniCoderTests
         End If
     End Sub
 
-    Private Shared Function Held(ByVal Device As EncoderDevice, ByVal Register As Integer, ByVal Words As Integer) As Integer
+    Friend Shared Function Held(ByVal Device As EncoderDevice, ByVal Register As Integer, ByVal Words As Integer) As Integer
         If Words = 2 Then Return (CInt(Device.Registers(Register)) << 16) Or Device.Registers(Register + 1)
         Return Device.Registers(Register)
     End Function
