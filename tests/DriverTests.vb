@@ -34,6 +34,9 @@ Public Class DriverTests
             MiniCoderTests.Put(Device, Register, Words, Value + 1)
             Assert.Equal((Value + 1).ToString, CallByName(Encoder, Name, CallType.Get))
         Next
+        ' Two-register values are signed both ways.
+        Encoder.P20_PositionOffset = "-5"
+        Assert.Equal("-5", Encoder.P20_PositionOffset)
         Device.Registers(1) = 1
         Device.Registers(2) = 2
         Device.Registers(3) = 0
@@ -72,6 +75,7 @@ Public Class DriverTests
         Encoder.DeviceAddress = 17
         Assert.Equal("err", Encoder.P15_SystemStatus)
         Assert.StartsWith("Timeout", Traffic(Traffic.Count - 3))
+        Assert.Equal("err", Encoder.P21_PositionAngle)
         Encoder.DeviceAddress = 235
         Encoder.Close()
         Assert.Equal("err", Encoder.P15_SystemStatus)
@@ -134,6 +138,8 @@ Public Class DriverTests
         Dim Stepper As New clsNanoStepCommands
         Stepper.Init(3, 100, 100, 50, 10)
         Assert.Equal({0.18, 2000.0}, {Stepper.GetStepAngle, CDbl(Stepper.StepsPerTurn)})
+        Stepper.Init(2, 100, 100, 50, 10)
+        Assert.Equal({2.5, 0.288, 1250.0}, {Stepper.GetResolution, Stepper.GetStepAngle, CDbl(Stepper.StepsPerTurn)})
         Stepper.Direction = False
         Dim Start As Integer = StepDirectionDriver.Position
         Stepper.Move(300)

@@ -142,6 +142,10 @@ Public Class MiniCoderTests
                 Assert.Equal("n/a", w.Box("txtGetSysStatus"))
                 Assert.Equal("Timeout: no answer from the device", w.Box("txtAckNack"))
                 Assert.Equal(Color.Red, w.Control(Of TextBox)("txtAckNack").BackColor)
+                w.Click("btnGetGainA")
+                Assert.Equal("n/a", w.Box("txtGetGainA"))
+                w.Click("btnGetSpeed")
+                Assert.Equal("n/a", w.Box("txtGetSpeed"))
                 w.Type("txtDeviceAddr", "236")
                 w.Click("btnGetAddress")
                 Assert.Equal("236", w.Box("txtGetAddress"))
@@ -150,6 +154,12 @@ Public Class MiniCoderTests
                 w.Device.Registers(&H104) = 235
                 w.Type("txtDeviceAddr", "235")
             End Try
+            ' An address above 255 is not taken, neither typed nor on opening.
+            w.Type("txtDeviceAddr", "300")
+            w.Click("btnClose")
+            w.Click("btnOpen")
+            Assert.False(w.Control(Of Button)("btnOpen").Enabled)
+            w.Type("txtDeviceAddr", "235")
         End Using
     End Sub
 
@@ -263,6 +273,12 @@ Public Class MiniCoderTests
             Dim Lines() As String = w.Control(Of TextBox)("txtDACReadings").Lines
             Assert.Equal("     10.000mA", Lines(6))
             Assert.Equal("      10.454V", Lines(7))
+            ' With channel 1 at 0, channel 0 drives the negative side through its own gain.
+            Put(w.Device, &H330, 1, 3920)
+            Put(w.Device, &H331, 1, 0)
+            Put(w.Device, &H134, 1, 2224)
+            w.Click("btnGetDACReadings")
+            Assert.Equal("     -15.680V", w.Control(Of TextBox)("txtDACReadings").Lines(7))
             w.Control(Of RadioButton)("rbMode2").Checked = True
             Assert.Equal(2, Held(w.Device, &H105, 1))
             w.Control(Of RadioButton)("rbMode0").Checked = True
@@ -304,14 +320,14 @@ Public Class MiniCoderTests
     Public Sub LoadParametersWritesEachListedValueAfterTheBeginMarker()
         Dim Path As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString & ".PAR")
         File.WriteAllLines(Path, {"&H203,9,before the marker", "<BEGIN> ", "&H208,     5,  R208_ResetMode", "&H216,x,  R216_SpeedFilter",
-                                  "&H214,3", "&H777,4,  no such register", "&H20B,1,  R20B_TurnDirection", "<end> "})
+                                  "&H214,3", "&H209,100000,  R209_PresetValue", "&H777,4,  no such register", "&H20B,1,  R20B_TurnDirection", "<end> "})
         Using w As New Window
             Put(w.Device, &H203, 1, 0)
             Put(w.Device, &H216, 1, 8)
             Put(w.Device, &H214, 1, 0)
             Window.Answer(Path)
             w.Click("btnGetParams")
-            Assert.Equal({5, 1, 0, 8, 0}, {Held(w.Device, &H208, 1), Held(w.Device, &H20B, 1), Held(w.Device, &H203, 1), Held(w.Device, &H216, 1), Held(w.Device, &H214, 1)})
+            Assert.Equal({5, 1, 100000, 0, 8, 0}, {Held(w.Device, &H208, 1), Held(w.Device, &H20B, 1), Held(w.Device, &H209, 2), Held(w.Device, &H203, 1), Held(w.Device, &H216, 1), Held(w.Device, &H214, 1)})
             Assert.Equal(0, Held(w.Device, &H777, 1))
         End Using
     End Sub

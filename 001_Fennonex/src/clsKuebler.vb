@@ -225,6 +225,7 @@ Public Class clsKuebler
             moRs232.WriteTimeout = 200
             moRs232.Open()
             moRs232.DtrEnable = True
+            Connected = True
             Exit Sub
         Catch ex As Exception
             ' A failed open is not raised. InitPort reports it only through ok, which reads

@@ -227,8 +227,9 @@ Public Class clsMR330ModBusCommands
     Public ReadOnly Property P21_PositionAngle() As String  'Get Encoder Angle in deg*100
         Get
             GetDoubleRegister(&H3)
-            ' The device reports hundredths of a degree, so a RegValue of 12345 gives "123.45".
-            RcvString = (RegValue / 100).ToString("0.00")
+            ' The device reports hundredths of a degree, so a RegValue of 12345 gives "123.45". A
+            ' failed read keeps "err".
+            If Result = WSMBSControl.RESULT.SUCCESS Then RcvString = (RegValue / 100).ToString("0.00")
             Return RcvString
         End Get
     End Property
@@ -533,7 +534,7 @@ Public Class clsMR330ModBusCommands
 
     Property P33_Edge_Data() As String
         Get
-            System.Array.Clear(CCD_Data, 0, 250)
+            System.Array.Clear(Edge_Data, 0, 250)
             Return ""
         End Get
         Set(ByVal Value As String)
@@ -543,7 +544,7 @@ Public Class clsMR330ModBusCommands
 
     Property P34_Peaks_Data() As String
         Get
-            System.Array.Clear(CCD_Data, 0, 250)
+            System.Array.Clear(Peaks_Data, 0, 250)
             Return ""
         End Get
         Set(ByVal Value As String)
@@ -718,11 +719,10 @@ Public Class clsMR330ModBusCommands
         ByVal RegAddress As UInt16, _
         ByVal value As Integer)
 
-        ' Splits the value into high and low words: 70000 becomes high 1 and low 4464. A negative
-        ' value makes value >> 16 negative, and Convert.ToUInt16 throws an OverflowException for
-        ' that.
+        ' Splits the value into high and low words: 70000 becomes high 1 and low 4464, and -5
+        ' becomes high &HFFFF and low &HFFFB.
         Registers(1) = System.Convert.ToUInt16(value And &HFFFF)
-        Registers(0) = System.Convert.ToUInt16(value >> 16)
+        Registers(0) = System.Convert.ToUInt16((value >> 16) And &HFFFF)
         Result = WSMBS.WriteMultipleRegisters( _
             DeviceAddress, RegAddress, _
             2, _

@@ -5,7 +5,7 @@
 Public Class clsNanoStepCommands
 
     Private PPort As New InpOut32
-    Private CurrentResolution As Integer = 1
+    Private CurrentResolution As Double = 1
     Private ResolutionIndex As Integer
     Private CurrentAcceleration As Integer
     Private CurrentVelocity As Integer
@@ -208,7 +208,7 @@ Public Class clsNanoStepCommands
             Return CurrentIHOLD
         End Get
     End Property
-    Public ReadOnly Property GetResolution() As Integer
+    Public ReadOnly Property GetResolution() As Double
         Get
             Return CurrentResolution
         End Get

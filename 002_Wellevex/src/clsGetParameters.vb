@@ -39,7 +39,7 @@ Public Class clsGetParameters
             If DialogResult = 1 Then
                 Try
                     Dim fs As New System.IO.FileStream(szFileName, FileMode.Open)
-                    Dim sr As New System.IO.StreamReader(fs)
+                    Using sr As New System.IO.StreamReader(fs)
                     Dim ValueString As String
                     Dim Command() As String = New String(2) {}
 
@@ -87,6 +87,7 @@ Public Class clsGetParameters
                     Loop Until ValueString Is Nothing
 
                     sr.Close()
+                    End Using
                 Catch
                     ' Any exception, including conversion or write failures, shows this message.
                     MessageBox.Show("No File by Name " & szFileName & " found!", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)

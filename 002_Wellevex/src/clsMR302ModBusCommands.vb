@@ -218,7 +218,7 @@ Public Class clsMR302ModBusCommands
             End Get
             Set(ByVal value As Object)
                 iTag = value
-                OnPropertyChanged(New PropertyChangedEventArgs("SetTag"))
+                OnPropertyChanged(New PropertyChangedEventArgs("Tag"))
             End Set
         End Property
 
@@ -1098,10 +1098,10 @@ Public Class clsMR302ModBusCommands
     Public Function IsUnitReady() As Boolean
         ' Cleared here so that only a failure of this probe can set it.
         Timeout = False
+        ' A probe skipped because the port is missing or busy leaves this failure in place.
+        Result = WSMBS.Result.Timeout
         ' The status register at 0 serves as the probe.
         GetSingleRegister(0)
-        ' If the probe was skipped because the port is missing or busy, Result still holds the
-        ' previous transfer's outcome, and that decides the answer.
         iIsConnected = (Me.Result = WSMBS.Result.Ok)
         Return iIsConnected
     End Function
@@ -1145,12 +1145,12 @@ Public Class clsMR302ModBusCommands
     End Property
 
     ''' <summary>
-    ''' Device value in hundredths, e.g. 12345 gives "123.45". Built from RegValue, which only a
-    ''' successful read updates.
+    ''' Device value in hundredths, e.g. 12345 gives "123.45". A failed read gives "n/a".
     ''' </summary>
     Public ReadOnly Property R003_Speed() As String
         Get
             GetDoubleRegister(MoBs.R003_Speed)
+            If Result <> WSMBS.Result.Ok Then Return RcvString
             Return (RegValue / 100.0#).ToString("0.00")
         End Get
 
@@ -1191,12 +1191,11 @@ Public Class clsMR302ModBusCommands
     End Sub
 
     ''' <summary>
-    ''' Reads all 18 error registers from 64 but refreshes only the first 16 status entries, so "CMD
-    ''' Wrong Value" and "CMD Checksum" keep their previous counts.
+    ''' Reads all 18 error registers from 64 and refreshes the 18 status entries.
     ''' </summary>
     Public Sub R040_ErrorCounts()
         GetMultiRegister(MoBs.R040_Errors, 18)
-        StatusRefreshList(Registers, 16)
+        StatusRefreshList(Registers, 18)
     End Sub
 
 #Region " Get RCV string "
@@ -1434,12 +1433,12 @@ Public Class clsMR302ModBusCommands
 
     ''' <summary>
     ''' Converts the whole register: 0 gives False and any other number True. The Reg334Mask bits
-    ''' are not separated here.
+    ''' are not separated here. A failed read gives False.
     ''' </summary>
     Public ReadOnly Property R334_EEBitFields() As Boolean
         Get
             GetSingleRegister(MoBs.R334_BitField)
-            Return RcvString
+            Return Val(RcvString) <> 0
         End Get
     End Property
 
@@ -1743,83 +1742,83 @@ Public Class clsMR302ModBusCommands
         End Set
     End Property
 
-    Public Property R140_GainA() As Integer
+    Public Property R140_GainA() As String
         Get
             GetSingleRegister(MoBs.R140_GainA)
             Return RcvString
         End Get
-        Set(ByVal value As Integer)
+        Set(ByVal value As String)
             SendSingleRegister(MoBs.R140_GainA, CShort(value))
         End Set
     End Property
 
-    Public Property R141_OfsA() As Integer
+    Public Property R141_OfsA() As String
         Get
             GetSingleRegister(MoBs.R141_OfsA)
             Return RcvString
         End Get
-        Set(ByVal value As Integer)
+        Set(ByVal value As String)
             SendSingleRegister(MoBs.R141_OfsA, CShort(value))
         End Set
     End Property
 
-    Public Property R142_GainB() As Integer
+    Public Property R142_GainB() As String
         Get
             GetSingleRegister(MoBs.R142_GainB)
             Return RcvString
         End Get
-        Set(ByVal value As Integer)
+        Set(ByVal value As String)
             SendSingleRegister(MoBs.R142_GainB, CShort(value))
         End Set
     End Property
 
-    Public Property R143_OfsB() As Integer
+    Public Property R143_OfsB() As String
         Get
             GetSingleRegister(MoBs.R143_OfsB)
             Return RcvString
         End Get
-        Set(ByVal value As Integer)
+        Set(ByVal value As String)
             SendSingleRegister(MoBs.R143_OfsB, CShort(value))
         End Set
     End Property
 
 
-    Public Property R144_PWR1A() As Integer
+    Public Property R144_PWR1A() As String
         Get
             GetSingleRegister(MoBs.R144_PWR1A)
             Return RcvString
         End Get
-        Set(ByVal value As Integer)
+        Set(ByVal value As String)
             SendSingleRegister(MoBs.R144_PWR1A, CShort(value))
         End Set
     End Property
 
-    Public Property R145_PWR2A() As Integer
+    Public Property R145_PWR2A() As String
         Get
             GetSingleRegister(MoBs.R145_PWR2A)
             Return RcvString
         End Get
-        Set(ByVal value As Integer)
+        Set(ByVal value As String)
             SendSingleRegister(MoBs.R145_PWR2A, CShort(value))
         End Set
     End Property
 
-    Public Property R146_PWR1B() As Integer
+    Public Property R146_PWR1B() As String
         Get
             GetSingleRegister(MoBs.R146_PWR1B)
             Return RcvString
         End Get
-        Set(ByVal value As Integer)
+        Set(ByVal value As String)
             SendSingleRegister(MoBs.R146_PWR1B, CShort(value))
         End Set
     End Property
 
-    Public Property R147_PWR2B() As Integer
+    Public Property R147_PWR2B() As String
         Get
             GetSingleRegister(MoBs.R147_PWR2B)
             Return RcvString
         End Get
-        Set(ByVal value As Integer)
+        Set(ByVal value As String)
             SendSingleRegister(MoBs.R147_PWR2B, CShort(value))
         End Set
     End Property
@@ -2191,8 +2190,8 @@ Public Class clsMR302ModBusCommands
 
     ''' <summary>
     ''' Only ReadWrite and WrtOnly rows below address 1024 are written, with RegCount choosing a
-    ''' single or double write. Value goes through CShort, which throws on non-numeric text such as
-    ''' the initial "?".
+    ''' single or double write. Value goes through CShort or CInt, which throw on non-numeric text
+    ''' such as the initial "?".
     ''' </summary>
     Public Sub WriteCmd(ByVal Cmd As clsCommands)
         If Cmd.Access = clsCommands.Mode.ReadWrite Or Cmd.Access = clsCommands.Mode.WrtOnly Then
@@ -2200,7 +2199,7 @@ Public Class clsMR302ModBusCommands
                 If Cmd.RegCount = 1 Then
                     SendSingleRegister(CShort(Cmd.Register), CShort(Cmd.Value))
                 ElseIf Cmd.RegCount = 2 Then
-                    SendDoubleRegister(CShort(Cmd.Register), CShort(Cmd.Value))
+                    SendDoubleRegister(CShort(Cmd.Register), CInt(Cmd.Value))
                 End If
             End If
         End If

@@ -63,7 +63,7 @@ Public Class clsSaveParameters
 
             Try
                 Dim fs As New System.IO.FileStream(szFileName, FileMode.Create)
-                Dim sw As New System.IO.StreamWriter(fs)
+                Using sw As New System.IO.StreamWriter(fs)
 
                 sw.WriteLine("MR302 Parameter Settings")
                 sw.WriteLine("SAMPLE INSTRUMENTS LTD, Springfield, 555 0100")
@@ -88,6 +88,7 @@ Public Class clsSaveParameters
                 sw.WriteLine("<end> ")
 
                 sw.Close()
+                End Using
             Catch ex As Exception
                 MessageBox.Show("File by Name " & szFileName & " was not saved", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             End Try

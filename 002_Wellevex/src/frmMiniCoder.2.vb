@@ -87,9 +87,9 @@ Partial Public Class frmMiniCoder
         MR302 = New clsMR302ModBusCommands
         MR302.Baudrate = CInt(cbBaudRate.SelectedItem)
         MR302.Initport(CStr(cbComPort.SelectedItem), CInt(cbBaudRate.SelectedItem))
-        ' Val takes the leading number, so "12abc" gives 12. CByte throws an OverflowException for
-        ' anything above 255 or below 0.
-        MR302.DeviceAddress = CByte(Val(txtDeviceAddr.Text))
+        ' Val takes the leading number, so "12abc" gives 12. Above 255 the default address stays;
+        ' CByte throws an OverflowException below 0.
+        If Val(txtDeviceAddr.Text) <= 255 Then MR302.DeviceAddress = CByte(Val(txtDeviceAddr.Text))
         If MR302.ComPortOpen AndAlso MR302.IsUnitReady Then
             Text = "ZAPPY for MR302 VER 1.7 - ModBus - ComPort: " & cbComPort.SelectedItem & "      Baudrate: " & MR302.Baudrate
             ' The poll interval scales inversely with the link speed. At 9600 baud it is 48 *
@@ -285,8 +285,8 @@ Partial Public Class frmMiniCoder
     End Sub
 
     ''' <summary>
-    ''' Entries 0 through Length - 2 are written, each rounded to a whole number and padded to five
-    ''' characters. After every 16 values, a new indented row starts.
+    ''' Every entry is written, each rounded to a whole number and padded to five characters. After
+    ''' every 16 values, a new indented row starts.
     ''' </summary>
     Private Sub ExportToCArray(ByVal SaveData() As Double)
 
@@ -294,7 +294,7 @@ Partial Public Class frmMiniCoder
         If SetLogFile() = True Then
             Dim SaveDataSize As Integer = SaveData.Length
             LogFileWriter.WriteLine("// Reference Calibration Points")
-            LogFileWriter.Write("int Cal_Table_Data [" & (SaveDataSize - 1.ToString) & "]  =  {")
+            LogFileWriter.Write("int Cal_Table_Data [" & SaveDataSize.ToString & "]  =  {")
             j = 0
             For i = 0 To SaveDataSize - 2
                 LogFileWriter.Write(SaveData(i).ToString("0").PadLeft(5) & ",")
@@ -304,7 +304,7 @@ Partial Public Class frmMiniCoder
                     j = 0
                 End If
             Next
-            LogFileWriter.WriteLine(i.ToString & "};")
+            LogFileWriter.WriteLine(SaveData(i).ToString("0").PadLeft(5) & "};")
             LogFileWriter.Close()
         End If
 
@@ -664,10 +664,10 @@ Partial Public Class frmMiniCoder
 
     ''' <summary>
     ''' Every keystroke re-targets the device address, so partial input such as "1" on the way to
-    ''' "12" is applied immediately. Values over 255 throw.
+    ''' "12" is applied immediately. Values over 255 are not taken.
     ''' </summary>
     Private Sub txtDeviceAddr_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDeviceAddr.TextChanged
-        If MR302 Is Nothing Then
+        If MR302 Is Nothing OrElse Val(txtDeviceAddr.Text) > 255 Then
             Exit Sub
         End If
         MR302.DeviceAddress = CByte(Val(txtDeviceAddr.Text))
@@ -767,7 +767,7 @@ Partial Public Class frmMiniCoder
         ' instead of added.
         If lValues(1) = 0 Then
             gain = (CDbl(MR302.R134_VoltGainNegative) + 3920) / 4096
-            volts = volts + (lValues(0) - vOffset) / 3920 * -5.1043 * 2.048
+            volts = volts + (lValues(0) - vOffset) / 3920 * -5.1043 * 2.048 * gain
         End If
 
         Values(7) = (volts.ToString("0.000") & "V").PadLeft(13, CChar(" "))
