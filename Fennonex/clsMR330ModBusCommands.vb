@@ -207,26 +207,26 @@ Public Class clsMR330ModBusCommands
     ''' </summary>
     Public ReadOnly Property P20_PositionCount() As String
         Get
-            GetDoubleRegister(1)
+            GetDoubleRegister(ModBus.GetPosition)
             Return RcvString
         End Get
     End Property
 
     Property P20_PositionOffset() As String
         Get
-            GetDoubleRegister(&H100)
+            GetDoubleRegister(ModBus.PositionSet)
             Return RcvString
         End Get
         Set(ByVal Value As String)
             ' Val reads the leading number, so text that is not a number gives 0, and Int rounds
             ' down, so "12.7" gives 12 and "-1.5" gives -2.
-            SendDoubleRegister(&H100, Int(Val(Value)))
+            SendDoubleRegister(ModBus.PositionSet, Int(Val(Value)))
         End Set
     End Property
 
     Public ReadOnly Property P21_PositionAngle() As String  'Get Encoder Angle in deg*100
         Get
-            GetDoubleRegister(&H3)
+            GetDoubleRegister(ModBus.GetAngle)
             ' The device reports hundredths of a degree, so a RegValue of 12345 gives "123.45". A
             ' failed read keeps "err".
             If Result = WSMBSControl.RESULT.SUCCESS Then RcvString = (RegValue / 100).ToString("0.00")
@@ -236,136 +236,136 @@ Public Class clsMR330ModBusCommands
 
     Public ReadOnly Property P22_RPM() As String
         Get
-            GetDoubleRegister(&H5)
+            GetDoubleRegister(ModBus.GetRPM)
             Return RcvString
         End Get
     End Property
 
     Property P23_VoltMode() As String
         Get
-            GetSingleRegister(&H200)
+            GetSingleRegister(ModBus.VoltageMode)
             Return RcvString
         End Get
         Set(ByVal Value As String)
-            SendSingleRegister(&H200, Int(Val(Value)))
+            SendSingleRegister(ModBus.VoltageMode, Int(Val(Value)))
         End Set
     End Property
 
     Property P24_VoltScale() As String
         Get
-            GetDoubleRegister(&H201)
+            GetDoubleRegister(ModBus.VoltageScale)
             Return RcvString
         End Get
         Set(ByVal Value As String)
-            SendDoubleRegister(&H201, Int(Val(Value)))
+            SendDoubleRegister(ModBus.VoltageScale, Int(Val(Value)))
         End Set
     End Property
     Property P25_VoltFilter() As String
         Get
-            GetSingleRegister(&H203)
+            GetSingleRegister(ModBus.VoltageFilter)
             Return RcvString
         End Get
         Set(ByVal Value As String)
-            SendSingleRegister(&H203, Int(Val(Value)))
+            SendSingleRegister(ModBus.VoltageFilter, Int(Val(Value)))
         End Set
     End Property
     Property P26_CurrentMode() As String
         Get
-            GetSingleRegister(&H204)
+            GetSingleRegister(ModBus.CurrentMode)
             Return RcvString
         End Get
         Set(ByVal Value As String)
-            SendSingleRegister(&H204, Int(Val(Value)))
+            SendSingleRegister(ModBus.CurrentMode, Int(Val(Value)))
         End Set
     End Property
     Property P27_CurrentScale() As String
         Get
-            GetDoubleRegister(&H205)
+            GetDoubleRegister(ModBus.CurrentScale)
             Return RcvString
         End Get
         Set(ByVal Value As String)
-            SendDoubleRegister(&H205, Int(Val(Value)))
+            SendDoubleRegister(ModBus.CurrentScale, Int(Val(Value)))
         End Set
     End Property
     Property P28_CurrentFilter() As String
         Get
-            GetSingleRegister(&H207)
+            GetSingleRegister(ModBus.CurrentFilter)
             Return RcvString
         End Get
         Set(ByVal Value As String)
-            SendSingleRegister(&H207, Int(Val(Value)))
+            SendSingleRegister(ModBus.CurrentFilter, Int(Val(Value)))
         End Set
     End Property
     Property P29_ResetMode() As String
         Get
-            GetSingleRegister(&H208)
+            GetSingleRegister(ModBus.CounterResetMode)
             Return RcvString
         End Get
         Set(ByVal Value As String)
-            SendSingleRegister(&H208, Int(Val(Value)))
+            SendSingleRegister(ModBus.CounterResetMode, Int(Val(Value)))
         End Set
     End Property
     Property P2A_ResetValue() As String
         Get
-            GetDoubleRegister(&H209)
+            GetDoubleRegister(ModBus.HardwareResValue)
             Return RcvString
         End Get
         Set(ByVal Value As String)
-            SendDoubleRegister(&H209, Int(Val(Value)))
+            SendDoubleRegister(ModBus.HardwareResValue, Int(Val(Value)))
         End Set
     End Property
     Property P2B_Direction() As String
         Get
-            GetSingleRegister(&H20B)
+            GetSingleRegister(ModBus.Direction)
             Return RcvString
         End Get
         Set(ByVal Value As String)
-            SendSingleRegister(&H20B, Int(Val(Value)))
+            SendSingleRegister(ModBus.Direction, Int(Val(Value)))
         End Set
     End Property
     Property P2C_SetPoint1_ON() As String
         Get
-            GetDoubleRegister(&H230)
+            GetDoubleRegister(ModBus.Output1ON)
             Return RcvString
         End Get
         Set(ByVal Value As String)
-            SendDoubleRegister(&H230, Int(Val(Value)))
+            SendDoubleRegister(ModBus.Output1ON, Int(Val(Value)))
         End Set
     End Property
     Property P2D_SetPoint1_OFF() As String
         Get
-            GetDoubleRegister(&H232)
+            GetDoubleRegister(ModBus.Output1OFF)
             Return RcvString
         End Get
         Set(ByVal Value As String)
-            SendDoubleRegister(&H232, Int(Val(Value)))
+            SendDoubleRegister(ModBus.Output1OFF, Int(Val(Value)))
         End Set
     End Property
     Property P2E_SetPoint2_ON() As String
         Get
-            GetDoubleRegister(&H234)
+            GetDoubleRegister(ModBus.Output2ON)
             Return RcvString
         End Get
         Set(ByVal Value As String)
-            SendDoubleRegister(&H234, Int(Val(Value)))
+            SendDoubleRegister(ModBus.Output2ON, Int(Val(Value)))
         End Set
     End Property
     Property P2F_SetPoint2_OFF() As String
         Get
-            GetDoubleRegister(&H236)
+            GetDoubleRegister(ModBus.Output2OFF)
             Return RcvString
         End Get
         Set(ByVal Value As String)
-            SendDoubleRegister(&H236, Int(Val(Value)))
+            SendDoubleRegister(ModBus.Output2OFF, Int(Val(Value)))
         End Set
     End Property
     Property P12_DevAddress() As String
         Get
-            GetSingleRegister(&H104)
+            GetSingleRegister(ModBus.DeviceAddress)
             Return RcvString
         End Get
         Set(ByVal Value As String)
-            SendSingleRegister(&H104, Int(Val(Value)))
+            SendSingleRegister(ModBus.DeviceAddress, Int(Val(Value)))
         End Set
     End Property
     Sub DeviceReset()
@@ -382,35 +382,35 @@ Public Class clsMR330ModBusCommands
     End Sub
     Public ReadOnly Property P15_SystemStatus() As String
         Get
-            GetSingleRegister(&H0)
+            GetSingleRegister(ModBus.SysStatus)
             Return RcvString
         End Get
     End Property
 
     Public ReadOnly Property P16_DeviceName() As String
         Get
-            GetTextRegister(&H400)
+            GetTextRegister(ModBus.DeviceName)
             Return RcvString
         End Get
     End Property
 
     Public ReadOnly Property P17_Version() As String
         Get
-            GetTextRegister(&H404)
+            GetTextRegister(ModBus.Version)
             Return RcvString
         End Get
     End Property
 
     Property P18_SerialNumber() As String
         Get
-            GetDoubleRegister(&H408)
+            GetDoubleRegister(ModBus.SerialNumber)
             Return RcvString
         End Get
         Set(ByVal Value As String)
             ' Converting the Double from Val to Integer rounds to the nearest even number instead
             ' of truncating, so "12.5" gives 12.
             Dim SN As Integer = Val(Value)
-            SendDoubleRegister(&H408, SN)
+            SendDoubleRegister(ModBus.SerialNumber, SN)
         End Set
     End Property
 
@@ -424,11 +424,11 @@ Public Class clsMR330ModBusCommands
 
     Property P1A_VideoStart() As String
         Get
-            GetSingleRegister(&H130)
+            GetSingleRegister(ModBus.VideoStart)
             Return RcvString
         End Get
         Set(ByVal Value As String)
-            SendSingleRegister(&H130, Int(Val(Value)))
+            SendSingleRegister(ModBus.VideoStart, Int(Val(Value)))
         End Set
     End Property
 
@@ -436,68 +436,68 @@ Public Class clsMR330ModBusCommands
 
     Property P1B_VoltOutOffset() As String
         Get
-            GetSingleRegister(&H132)
+            GetSingleRegister(ModBus.VoltageOffset)
             Return RcvString
         End Get
         Set(ByVal Value As String)
-            SendSingleRegister(&H132, Int(Val(Value)))
+            SendSingleRegister(ModBus.VoltageOffset, Int(Val(Value)))
         End Set
     End Property
     Property P1C_VoltGainPositive() As String
         Get
-            GetSingleRegister(&H133)
+            GetSingleRegister(ModBus.VoltGainPos)
             Return RcvString
         End Get
         Set(ByVal Value As String)
-            SendSingleRegister(&H133, Int(Val(Value)))
+            SendSingleRegister(ModBus.VoltGainPos, Int(Val(Value)))
         End Set
     End Property
     Property P1D_VoltGainNegative() As String
         Get
-            GetSingleRegister(&H134)
+            GetSingleRegister(ModBus.VoltGainNeg)
             Return RcvString
         End Get
         Set(ByVal Value As String)
-            SendSingleRegister(&H134, Int(Val(Value)))
+            SendSingleRegister(ModBus.VoltGainNeg, Int(Val(Value)))
         End Set
     End Property
     Property P1E_CurrentGain() As String
         Get
-            GetSingleRegister(&H135)
+            GetSingleRegister(ModBus.CurrentGain)
             Return RcvString
         End Get
         Set(ByVal Value As String)
-            SendSingleRegister(&H135, Int(Val(Value)))
+            SendSingleRegister(ModBus.CurrentGain, Int(Val(Value)))
         End Set
     End Property
 #End Region
 
     Property P1F_Target_Level() As String
         Get
-            GetSingleRegister(&H131)
+            GetSingleRegister(ModBus.TargetLevel)
             Return RcvString
         End Get
         Set(ByVal Value As String)
-            SendSingleRegister(&H131, Int(Val(Value)))
+            SendSingleRegister(ModBus.TargetLevel, Int(Val(Value)))
         End Set
     End Property
 
     Sub SetNormalMode()
-        SendSingleRegister(&H105, 0)
+        SendSingleRegister(ModBus.OperatingMode, OpMode.NORMAL)
     End Sub
     Sub SetCalMode()
-        SendSingleRegister(&H105, 1)
+        SendSingleRegister(ModBus.OperatingMode, OpMode.CAL)
     End Sub
     Sub SetDdebugMode()
-        SendSingleRegister(&H105, 2)
+        SendSingleRegister(ModBus.OperatingMode, OpMode.ENG)
     End Sub
     Sub SetRAWOutMode()
-        SendSingleRegister(&H105, 3)
+        SendSingleRegister(ModBus.OperatingMode, OpMode.RAW)
     End Sub
     Public Function P30_ADCRead(ByVal Channel As String) As String
         ' Channel text is added numerically, so "2" reads &H302. Text that is not a number throws
         ' an InvalidCastException.
-        Dim Address As Integer = CDbl(&H300) + Channel
+        Dim Address As Integer = CDbl(ModBus.ADCREAD1) + Channel
         GetSingleRegister(Address)
         System.Threading.Thread.Sleep(1)
         Return RcvString
@@ -507,7 +507,7 @@ Public Class clsMR330ModBusCommands
     ''' </summary>
     Default Public ReadOnly Property P31_DACRead(ByVal Channel As String) As String
         Get
-            Dim Address As Integer = CDbl(&H330) + Channel
+            Dim Address As Integer = CDbl(ModBus.DAC1CHAN1) + Channel
             GetSingleRegister(Address)
             System.Threading.Thread.Sleep(1)
             Return RcvString
@@ -515,7 +515,7 @@ Public Class clsMR330ModBusCommands
     End Property
     Public WriteOnly Property P31_DACWrite(ByVal Channel As String) As String
         Set(ByVal Value As String)
-            Dim Address As Integer = CDbl(&H330) + Channel
+            Dim Address As Integer = CDbl(ModBus.DAC1CHAN1) + Channel
             SendSingleRegister(Address, Value)
             System.Threading.Thread.Sleep(1)
         End Set
@@ -568,29 +568,29 @@ Public Class clsMR330ModBusCommands
 
     Property P37_OutputVoltage() As String
         Get
-            GetSingleRegister(&H308)
+            GetSingleRegister(ModBus.VoltageDAC)
             Return RcvString
         End Get
         Set(ByVal Value As String)
-            SendSingleRegister(&H308, Value)
+            SendSingleRegister(ModBus.VoltageDAC, Value)
         End Set
     End Property
     Property P36_OutputCurrent() As String
         Get
-            GetSingleRegister(&H309)
+            GetSingleRegister(ModBus.CurrentDAC)
             Return RcvString
         End Get
         Set(ByVal Value As String)
-            SendSingleRegister(&H309, Value)
+            SendSingleRegister(ModBus.CurrentDAC, Value)
         End Set
     End Property
     Property P38_OperatingMode() As String
         Get
-            GetSingleRegister(&H105)
+            GetSingleRegister(ModBus.OperatingMode)
             Return RcvString
         End Get
         Set(ByVal Value As String)
-            SendSingleRegister(&H105, Value)
+            SendSingleRegister(ModBus.OperatingMode, Value)
         End Set
     End Property
     Property P3A_LED_Current() As String

@@ -1938,16 +1938,16 @@ Public Class clsMR302ModBusCommands
         Get
             Select Case Bad
                 Case 0
-                    GetSingleRegister(&H999)
+                    GetSingleRegister(MoBs.R999_BadReg)
                 Case 1
                     GetDoubleRegister(0)
                 Case 2
-                    SendSingleCoil(&H1009, True)
+                    SendSingleCoil(MoBs.FC59_UnknownFunction, True)
             End Select
             Return RcvString
         End Get
         Set(ByVal value As String)
-            SendSingleRegister(&H999, CShort(value))
+            SendSingleRegister(MoBs.R999_BadReg, CShort(value))
         End Set
     End Property
 
