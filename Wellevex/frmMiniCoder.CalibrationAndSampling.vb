@@ -81,7 +81,7 @@ Partial Public Class frmMiniCoder
     MR302.R135_CurrentGain = txtSetCurrentGain.Text
   End Sub
 
-  Private Sub CheckBox1_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles cbContnous.CheckedChanged
+  Private Sub cbContnous_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles cbContnous.CheckedChanged
     If cbContnous.Checked = True Then
       TaskTimer.Start()
     Else

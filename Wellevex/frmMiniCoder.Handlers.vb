@@ -4,7 +4,7 @@ Partial Public Class frmMiniCoder
     Private WithEvents MR302 As clsMR302ModBusCommands
 
 
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmMiniCoder_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         TaskTimer.Enabled = False
         cbComPort.Items.Clear()
         cbBaudRate.Items.Clear()
@@ -434,7 +434,7 @@ Partial Public Class frmMiniCoder
     ''' The combo index is converted to the device's encoding before it is written.
     ''' GetComPortParameters performs the reverse conversion.
     ''' </summary>
-    Private Sub btnGetBaudSerial_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetBaudSerial.Click
+    Private Sub btnSetBaudSerial_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetBaudSerial.Click
         MR302.R139_ComBaudRate = MR302.ComParsToByte(cbbBaudrate.SelectedIndex)
     End Sub
 
