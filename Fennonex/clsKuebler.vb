@@ -96,9 +96,7 @@ Public Class clsKuebler
     End Property
 
     Public Function GetPosition() As Integer
-        Dim a As Integer
-        a = HexToDec(ReadEncoder("P"))
-        GetPosition = a
+        GetPosition = HexToDec(ReadEncoder("P"))
     End Function
 
     Private Function HexToDec(ByVal hexstring As String) As Integer
@@ -114,8 +112,7 @@ Public Class clsKuebler
     End Function
 
     Private Function ZeroValue() As Integer
-        Dim a As Integer = &H3FFFFF
-        ZeroValue = a
+        ZeroValue = &H3FFFFF
     End Function
 
     Public Sub SetToZero()
@@ -154,16 +151,12 @@ Public Class clsKuebler
     End Function
     Public Function ReadEncoder(ByVal Cmd As String) As String
         WriteEncoder(Cmd)
-        Dim mystr As String = "0"
-        mystr = ReadFromCom()
-        Return mystr
+        Return ReadFromCom()
     End Function
 
     Private Function GetEoS() As Integer
-        Dim myindex As Integer
         ' Returns -1 when Chr(1) is absent.
-        myindex = RcvString.IndexOf(Chr(1))
-        Return myindex
+        Return RcvString.IndexOf(Chr(1))
     End Function
 
     Private Function ReadFromCom() As String

@@ -102,8 +102,7 @@ Public Class clsLIN417_15Commands
     ''' show speed according to resolution
     ''' </summary>
     Private Function SelectSpeed() As Integer
-        Dim Sp As Integer = SpeedTbl(ResolutionIndex)
-        Return Sp
+        Return SpeedTbl(ResolutionIndex)
     End Function
 
 
@@ -186,15 +185,13 @@ Public Class clsLIN417_15Commands
 
     Public Function GetPosition() As String
 
-        Dim a As String = String.Empty
-        Return a
+        Return String.Empty
 
     End Function
 
     Public Function GetSmooth() As String
 
-        Dim a As String = String.Empty
-        Return a
+        Return String.Empty
 
     End Function
 

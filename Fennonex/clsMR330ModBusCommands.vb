@@ -167,7 +167,7 @@ Public Class clsMR330ModBusCommands
             .CommPort = CommPortNumber
             .Mode = WSMBSControl.MODE_ENUM.RTU
             .Parity = WSMBSControl.PARITY_ENUM.[None]
-            .ResponseTimeout = CType(200, System.UInt16)
+            .ResponseTimeout = 200
             .StopBits = WSMBSControl.STOPBITS_ENUM.[One]
             .LicenseKey("YOUR-LICENSE-KEY")
         End With

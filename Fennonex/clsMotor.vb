@@ -69,7 +69,7 @@ Public Class clsMotor
 
     Public Sub MoveUp(ByVal Steps As Integer)
         Dim CMD As String = String.Empty
-        CMD &= CMD & "/1P" & Steps.ToString & "R"
+        CMD &= "/1P" & Steps.ToString & "R"
         SendCommand(CMD)
     End Sub
 

@@ -57,8 +57,7 @@ Public Class clsNanoStepCommands
     Private Function SelectSpeed() As Integer
 
         ' Higher resolutions get a smaller delay floor, so the speed stays roughly the same.
-        Dim s = SpeedTbl(ResolutionIndex)
-        Return (s)
+        Return SpeedTbl(ResolutionIndex)
 
     End Function
 

@@ -1424,7 +1424,7 @@ Public Class clsMR302ModBusCommands
     Public Property R237_SetPulswidth() As String
         Get
             GetSingleRegister(MoBs.R237_SetPulseWidth)
-            Return CStr(RcvString)
+            Return RcvString
         End Get
         Set(ByVal value As String)
             SendSingleRegister(MoBs.R237_SetPulseWidth, CShort(Int(Val(value))))

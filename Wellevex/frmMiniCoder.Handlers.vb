@@ -849,30 +849,30 @@ Partial Public Class frmMiniCoder
 
 
     Private Sub btnGetTrimA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGetPwr1A.Click
-        txtGetTrimA.Text = CStr(MR302.R144_PWR1A)
+        txtGetTrimA.Text = MR302.R144_PWR1A
 
     End Sub
 
     Private Sub btnSetTrim_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetPwr1A.Click
-        MR302.R144_PWR1A = CInt(txtSetTrimA.Text)
+        MR302.R144_PWR1A = txtSetTrimA.Text
 
     End Sub
 
     Private Sub btnGetTrimB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGetTrimB.Click
-        txtGetTrimB.Text = CStr(MR302.R145_PWR2A)
+        txtGetTrimB.Text = MR302.R145_PWR2A
     End Sub
 
     Private Sub btnSetTrimB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetTrimB.Click
-        MR302.R145_PWR2A = CInt(txtSetTrimB.Text)
+        MR302.R145_PWR2A = txtSetTrimB.Text
     End Sub
 
     Private Sub btnGetPowerA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGetPowerA.Click
-        txtGetPowerA.Text = CStr(MR302.R146_PWR1B)
+        txtGetPowerA.Text = MR302.R146_PWR1B
 
     End Sub
 
     Private Sub btnSetPowerA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetPowerA.Click
-        MR302.R146_PWR1B = CInt(txtSetPowerA.Text)
+        MR302.R146_PWR1B = txtSetPowerA.Text
     End Sub
 
 End Class
