@@ -1101,7 +1101,7 @@ Public Class clsMR302ModBusCommands
         ' A probe skipped because the port is missing or busy leaves this failure in place.
         Result = WSMBS.Result.Timeout
         ' The status register at 0 serves as the probe.
-        GetSingleRegister(0)
+        GetSingleRegister(MoBs.R000_Status)
         iIsConnected = (Me.Result = WSMBS.Result.Ok)
         Return iIsConnected
     End Function
@@ -1940,7 +1940,7 @@ Public Class clsMR302ModBusCommands
                 Case 0
                     GetSingleRegister(MoBs.R999_BadReg)
                 Case 1
-                    GetDoubleRegister(0)
+                    GetDoubleRegister(MoBs.R000_Status)
                 Case 2
                     SendSingleCoil(MoBs.FC59_UnknownFunction, True)
             End Select
@@ -2170,10 +2170,10 @@ Public Class clsMR302ModBusCommands
         Dim i As clsCommands
         '   Return values have wrong byte order, 2 bytes need to be reversed !!
         For Each i In Commands
-            If i.Regs = 1024 And Not i.Access = clsCommands.Mode.WrtOnly Then     ' Device Name, 4 ascii  registers
+            If i.Regs = MoBs.R400_DeviceName And Not i.Access = clsCommands.Mode.WrtOnly Then     ' Device Name, 4 ascii  registers
                 GetTextRegister(i.Regs)
                 i.Value = RcvString
-            ElseIf i.Regs = 1028 And Not i.Access = clsCommands.Mode.WrtOnly Then ' Version, 4 ascii  registers
+            ElseIf i.Regs = MoBs.R404_Version And Not i.Access = clsCommands.Mode.WrtOnly Then ' Version, 4 ascii  registers
                 GetTextRegister(i.Regs)
                 i.Value = RcvString
             ElseIf Not i.Access = clsCommands.Mode.WrtOnly Then
