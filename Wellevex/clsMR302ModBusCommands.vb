@@ -1696,10 +1696,10 @@ Public Class clsMR302ModBusCommands
     ''' </summary>
     Public Function ComParsToByte(ByVal Baudrate As Integer) As Integer
         ' Parity and !character length for preset byte
-        Dim dummy As Integer
-        dummy = (Baudrate And &HF) Or &H80
-        R139_ComBaudRate = dummy
-        Return dummy
+        Dim SetupByte As Integer
+        SetupByte = (Baudrate And &HF) Or &H80
+        R139_ComBaudRate = SetupByte
+        Return SetupByte
     End Function
 
     Public Property R139_ComBaudRate() As Integer
