@@ -29,14 +29,14 @@ Public Class clsDiagnosticReport
         ReadingDialog.Close()
 
         ' Create the report file 
-        Cmd = clsMR302ModBusCommands.clsCommands.FindItem(1032, MR302.ListCommands)
+        Cmd = clsMR302ModBusCommands.clsCommands.FindItem(clsMR302ModBusCommands.MoBs.R408_SerialNumber, MR302.ListCommands)
         If Cmd Is Nothing Then
             szSerialNumber = "SSSSS"
         Else
             szSerialNumber = Cmd.Value
         End If
 
-        Cmd = clsMR302ModBusCommands.clsCommands.FindItem(1028, MR302.ListCommands)
+        Cmd = clsMR302ModBusCommands.clsCommands.FindItem(clsMR302ModBusCommands.MoBs.R404_Version, MR302.ListCommands)
         If Cmd Is Nothing Then
             szFirmwareVersion = "VVVVV"
         Else
