@@ -1880,7 +1880,6 @@ Public Class clsMR302ModBusCommands
     ''' Reads seven consecutive registers from &amp;H300, one request each, with 1 ms between them.
     ''' </summary>
     Public Function R300_ADCReadAll() As Integer()
-        Dim j As Integer
         Dim p As Integer
         Dim ADCVals(6) As Integer
         For p = 0 To 6
@@ -1888,7 +1887,6 @@ Public Class clsMR302ModBusCommands
             ADCVals(p) = Registers(0)
             System.Threading.Thread.Sleep(1)
         Next p
-        j = MoBs.R300_ADC_MinA + p
         Return ADCVals
     End Function
 

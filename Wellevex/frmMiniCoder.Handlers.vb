@@ -751,7 +751,6 @@ Partial Public Class frmMiniCoder
         Dim current As Double = (lValues(2) + 1) / 10240 * 20
         Values(6) = (current.ToString("0.000") & "mA").PadLeft(13, CChar(" "))
         Dim volts As Double
-        Dim Cts As Double
         Dim vOffset As Integer = CInt(MR302.R132_VoltOutOffset)
         Dim gain As Double
 
